@@ -11,6 +11,7 @@ Namespace ASP
 ''' </summary>
 Public Class hk_usergroupwisesettings_aspx
     Inherits HK_UserGroupWiseSettings
+    Implements System.Web.SessionState.IRequiresSessionState
     
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Public Sub New()
@@ -24,7 +25,7 @@ Public Class hk_usergroupwisesettings_aspx
             Global.ASP.hk_usergroupwisesettings_aspx.__stringResource = Me.ReadStringResource
             ' Both the markup file and its code file are listed, which ties this page to both of
             ' them; editing either one invalidates the page.
-            Global.ASP.hk_usergroupwisesettings_aspx.__fileDependencies = Global.System.Web.UI.TemplateControl.GetWrappedFileDependencies(New String() {"~/HK/UserGroupWiseSettings.aspx", "~/HK/UserGroupWiseSettings.aspx.vb"})
+            Global.ASP.hk_usergroupwisesettings_aspx.__fileDependencies = Me.GetWrappedFileDependencies(New String() {"~/HK/UserGroupWiseSettings.aspx", "~/HK/UserGroupWiseSettings.aspx.vb"})
             Global.ASP.hk_usergroupwisesettings_aspx.__initialized = true
         End If
     End Sub
@@ -838,7 +839,8 @@ Public Class hk_usergroupwisesettings_aspx
         ctrl = New System.Web.UI.UpdatePanel
         Me.UpdParameter = ctrl
         ctrl.ContentTemplate = New System.Web.UI.CompiledTemplateBuilder(AddressOf Me.__BuildControl__control13)
-        CType(ctrl,System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 100%;")
+        ' Mono's UpdatePanel is no IAttributeAccessor (a direct call aborts Mono): there the style is left out.
+        TryCast(CObj(ctrl),System.Web.UI.IAttributeAccessor)?.SetAttribute("style", "width: 100%;")
         ctrl.ID = "UpdParameter"
         Return ctrl
     End Function
