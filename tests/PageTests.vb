@@ -108,7 +108,7 @@ Public Class PageTests
             Dim form = Browser.Form(browser.SignIn("TA"))
             form("cmbUsers") = "TA"
             Dim html As String = browser.PostBack(form, "cmbUsers")
-            form = Browser.Form(html)
+            form = Browser.Form(html.Replace("checked=""checked""", ""))
             Browser.Tick(form, html, "data-bdcode", "B101")
             Dim logLength As Long = If(File.Exists(Site.LogFile), New FileInfo(Site.LogFile).Length, 0)
             html = browser.PostBack(form, "btnSave")
