@@ -67,7 +67,8 @@ Public Class Browser
     ''' <summary>Requests the page, is sent to the sign-in page, signs in and returns the page.</summary>
     Public Function SignIn(ByVal userCode As String) As String
         Dim signInUrl As Uri = _client.GetAsync(_site.PageUrl).Result.RequestMessage.RequestUri
-        Return Send(signInUrl, New Dictionary(Of String, String) From {{"UserCode", userCode}})
+        Dim form As New FormUrlEncodedContent(New Dictionary(Of String, String) From {{"UserCode", userCode}})
+        Return _client.PostAsync(signInUrl, form).Result.Content.ReadAsStringAsync().Result
     End Function
 
     ''' <summary>Posts the page's form, as the event target's postback does.</summary>
@@ -81,10 +82,6 @@ Public Class Browser
         End If
         request.Content = New FormUrlEncodedContent(form)
         Return _client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
-    End Function
-
-    Private Function Send(ByVal url As Uri, ByVal form As Dictionary(Of String, String)) As String
-        Return _client.PostAsync(url, New FormUrlEncodedContent(form)).Result.Content.ReadAsStringAsync().Result
     End Function
 
     ''' <summary>The form fields the page would post: hidden fields, ticked boxes and the chosen user.</summary>
