@@ -31,6 +31,9 @@ error_log $run/nginx-error.log;
 events {}
 http {
     access_log off;
+    # No body limit of nginx's own: a large ward list posts megabytes, and ASP.NET's
+    # maxRequestLength sets the limit, as under IIS.
+    client_max_body_size 0;
     client_body_temp_path $run/tmp/body;
     fastcgi_temp_path $run/tmp/fastcgi;
     proxy_temp_path $run/tmp/proxy;

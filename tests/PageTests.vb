@@ -86,6 +86,28 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub Save_OfAHospitalWithThousandsOfBeds_StoresEveryTick()
+        ' Two thousand more beds make the page's form post well over a megabyte.
+        Site.Sql("WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 2000)
+                  INSERT INTO BED_MASTER (BD_CODE, NS, BDC_NO) SELECT printf('TBED%04d', i), 'TEST NS', 'TEST BED ' || i FROM n")
+        Try
+            Dim browser As New Browser(_site)
+            Dim form = Browser.Form(browser.SignIn("TA"))
+            form("cmbUsers") = "TA"
+            Dim html As String = browser.PostBack(form, "cmbUsers")
+            form = Browser.Form(html)
+            For Each m As Match In Regex.Matches(html, "name=""(RptBeds\$ctl\d+\$chkRoWSelect)""")
+                form(m.Groups(1).Value) = "on"
+            Next
+            html = browser.PostBack(form, "btnSave")
+            Assert.Contains("ShowError('Info','Data Saved Successfully')", html)
+            Assert.Equal(CLng(Site.Sql("SELECT COUNT(*) FROM BED_MASTER").Rows(0)(0)), Saved("TA").LongLength)
+        Finally
+            Site.Sql("DELETE FROM BED_MASTER WHERE BD_CODE LIKE 'TBED%'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Save_WithNoUserChosen_WarnsAndSavesNothing()
         Dim browser As New Browser(_site)
         Dim html As String = browser.SignIn("TA")

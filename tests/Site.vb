@@ -80,7 +80,9 @@ Public Class Browser
             form("__ASYNCPOST") = "true"
             request.Headers.Add("X-MicrosoftAjax", "Delta=true")
         End If
-        request.Content = New FormUrlEncodedContent(form)
+        ' Encoded by hand: FormUrlEncodedContent refuses a value as long as a large page's view state.
+        request.Content = New StringContent(String.Join("&", form.Select(Function(f) Net.WebUtility.UrlEncode(f.Key) & "=" & Net.WebUtility.UrlEncode(f.Value))),
+                                            Text.Encoding.UTF8, "application/x-www-form-urlencoded")
         Return _client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
     End Function
 
