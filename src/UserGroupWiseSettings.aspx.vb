@@ -120,8 +120,6 @@ Partial Class HK_UserGroupWiseSettings
             Dim Usersave As New HouseKeepingDto()
             With Usersave
                 .usercode = cmbUsers.SelectedValue
-                Dim cntcheck As Integer = rptLocation.Items.Count
-                Dim cntbdcheck As Integer = RptBeds.Items.Count
                 Dim lstblaobj As New List(Of LocationDto)
                 Dim lstbldobj As New List(Of BedsDto)
                 For intRowCnt As Integer = 0 To rptLocation.Items.Count - 1
@@ -140,7 +138,7 @@ Partial Class HK_UserGroupWiseSettings
                     Dim objbeddto As New BedsDto
                     If DirectCast(RptBeds.Items(intRowCnt).FindControl("chkRoWSelect"), CheckBox).Checked = True Then
 
-                        objbeddto.bdcode = CType(DirectCast(RptBeds.Items(intRowCnt).FindControl("hidbdcode"), HtmlInputHidden).Value, String)
+                        objbeddto.bdcode = DirectCast(RptBeds.Items(intRowCnt).FindControl("hidbdcode"), HtmlInputHidden).Value
 
                     End If
                     ' Only nonempty bed codes are kept.
@@ -211,7 +209,7 @@ Partial Class HK_UserGroupWiseSettings
                     Next
                     For c2 As Integer = 0 To RptBeds.Items.Count - 1
                         If Not IsDBNull(dr("BD_CODE")) Then
-                            If dr("BD_CODE") = CType(DirectCast(RptBeds.Items(c2).FindControl("hidbdcode"), HtmlInputHidden).Value, String) Then
+                            If dr("BD_CODE") = DirectCast(RptBeds.Items(c2).FindControl("hidbdcode"), HtmlInputHidden).Value Then
                                 DirectCast(RptBeds.Items(c2).FindControl("chkRoWSelect"), CheckBox).Checked = True
                             End If
                         End If
