@@ -120,8 +120,8 @@ Partial Class HK_UserGroupWiseSettings
             Dim Usersave As New HouseKeepingDto()
             With Usersave
                 .usercode = cmbUsers.SelectedValue
-                Dim lstblaobj As New List(Of LocationDto)
-                Dim lstbldobj As New List(Of BedsDto)
+                Dim lstLocations As New List(Of LocationDto)
+                Dim lstBeds As New List(Of BedsDto)
                 For intRowCnt As Integer = 0 To rptLocation.Items.Count - 1
                     Dim objlocdto As New LocationDto
                     If DirectCast(rptLocation.Items(intRowCnt).FindControl("chkRoWSelect"), CheckBox).Checked = True Then
@@ -131,7 +131,7 @@ Partial Class HK_UserGroupWiseSettings
                     ' Only nonzero location codes are kept, so a ticked row whose code is 0 is
                     ' dropped.
                     If Not objlocdto.hlcode = 0 Then
-                        lstblaobj.Add(objlocdto)
+                        lstLocations.Add(objlocdto)
                     End If
                 Next
                 For intRowCnt As Integer = 0 To RptBeds.Items.Count - 1
@@ -143,12 +143,12 @@ Partial Class HK_UserGroupWiseSettings
                     End If
                     ' Only nonempty bed codes are kept.
                     If Not objbeddto.bdcode = "" Then
-                        lstbldobj.Add(objbeddto)
+                        lstBeds.Add(objbeddto)
                     End If
                 Next
 
-                .location = lstblaobj
-                .beds = lstbldobj
+                .location = lstLocations
+                .beds = lstBeds
             End With
             Dim _oHouseKeepBLL As New HouseKeepingBLL()
             Dim result As Object = _oHouseKeepBLL.SaveUserSettings(Usersave)
@@ -191,37 +191,37 @@ Partial Class HK_UserGroupWiseSettings
         Dim result As DataTable = _oHouseKeepBLL.GetUserGroupSettings(Ugcode)
         If Not IsNothing(result) Then
             If result.Rows.Count > 0 Then
-                For c4 As Integer = 0 To rptLocation.Items.Count - 1
-                    DirectCast(rptLocation.Items(c4).FindControl("chkRoWSelect"), CheckBox).Checked = False
+                For intRowCnt As Integer = 0 To rptLocation.Items.Count - 1
+                    DirectCast(rptLocation.Items(intRowCnt).FindControl("chkRoWSelect"), CheckBox).Checked = False
                 Next
-                For c5 As Integer = 0 To RptBeds.Items.Count - 1
-                    DirectCast(RptBeds.Items(c5).FindControl("chkRoWSelect"), CheckBox).Checked = False
+                For intRowCnt As Integer = 0 To RptBeds.Items.Count - 1
+                    DirectCast(RptBeds.Items(intRowCnt).FindControl("chkRoWSelect"), CheckBox).Checked = False
                 Next
                 For Each dr As DataRow In result.Rows
-                    For c2 As Integer = 0 To rptLocation.Items.Count - 1
+                    For intRowCnt As Integer = 0 To rptLocation.Items.Count - 1
                         ' A row may carry a location code, a bed code or both, and null columns
                         ' are skipped.
                         If Not IsDBNull(dr("HL_CODE")) Then
-                            If dr("HL_CODE") = DirectCast(rptLocation.Items(c2).FindControl("hidlocode"), HtmlInputHidden).Value Then
-                                DirectCast(rptLocation.Items(c2).FindControl("chkRoWSelect"), CheckBox).Checked = True
+                            If dr("HL_CODE") = DirectCast(rptLocation.Items(intRowCnt).FindControl("hidlocode"), HtmlInputHidden).Value Then
+                                DirectCast(rptLocation.Items(intRowCnt).FindControl("chkRoWSelect"), CheckBox).Checked = True
                             End If
                         End If
                     Next
-                    For c2 As Integer = 0 To RptBeds.Items.Count - 1
+                    For intRowCnt As Integer = 0 To RptBeds.Items.Count - 1
                         If Not IsDBNull(dr("BD_CODE")) Then
-                            If dr("BD_CODE") = DirectCast(RptBeds.Items(c2).FindControl("hidbdcode"), HtmlInputHidden).Value Then
-                                DirectCast(RptBeds.Items(c2).FindControl("chkRoWSelect"), CheckBox).Checked = True
+                            If dr("BD_CODE") = DirectCast(RptBeds.Items(intRowCnt).FindControl("hidbdcode"), HtmlInputHidden).Value Then
+                                DirectCast(RptBeds.Items(intRowCnt).FindControl("chkRoWSelect"), CheckBox).Checked = True
                             End If
                         End If
                     Next
 
                 Next
             Else
-                For c2 As Integer = 0 To rptLocation.Items.Count - 1
-                    DirectCast(rptLocation.Items(c2).FindControl("chkRoWSelect"), CheckBox).Checked = False
+                For intRowCnt As Integer = 0 To rptLocation.Items.Count - 1
+                    DirectCast(rptLocation.Items(intRowCnt).FindControl("chkRoWSelect"), CheckBox).Checked = False
                 Next
-                For c3 As Integer = 0 To RptBeds.Items.Count - 1
-                    DirectCast(RptBeds.Items(c3).FindControl("chkRoWSelect"), CheckBox).Checked = False
+                For intRowCnt As Integer = 0 To RptBeds.Items.Count - 1
+                    DirectCast(RptBeds.Items(intRowCnt).FindControl("chkRoWSelect"), CheckBox).Checked = False
                 Next
             End If
         End If
